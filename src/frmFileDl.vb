@@ -1,0 +1,116 @@
+Public Class frmFileDl
+
+    Dim wc As Net.WebClient
+    Dim consoleVersion As Integer = 0
+    Dim downloadLink As String = Nothing
+
+    Private Sub frmFileDl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        wc = New Net.WebClient()
+    End Sub
+
+    Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
+        Dim fldBrowse As New FolderBrowserDialog()
+
+        If fldBrowse.ShowDialog() = DialogResult.OK Then
+            txtPath.Text = fldBrowse.SelectedPath
+        End If
+    End Sub
+
+    Private Sub btnDwn_Click(sender As Object, e As EventArgs) Handles btnDwn.Click
+
+        ' consoleVersion stays 0 until a region is picked, because only
+        ' ComboBox1_SelectedIndexChanged sets it (1 or 2).
+        If Not consoleVersion = 0 Then
+            ' The button caption doubles as the download state: "Download" starts a download, any
+            ' other caption cancels it.
+            Select Case btnDwn.Text
+                Case "Download"
+                    ' The cancel branch removes this handler, so a restarted download does not
+                    ' report progress twice.
+                    AddHandler wc.DownloadProgressChanged, AddressOf ProgChanged
+                    ' The path is built by plain concatenation, so selectedDriveLetter must
+                    ' already end with a separator.
+                    wc.DownloadFileAsync(New Uri(downloadLink), selectedDriveLetter & "sega_update.img")
+                    btnDwn.Text = "Cancel Download"
+                    ' The region is locked while downloading so downloadLink cannot change
+                    ' mid-transfer.
+                    ComboBox1.Enabled = False
+                Case Else
+                    wc.CancelAsync()
+                    RemoveHandler wc.DownloadProgressChanged, AddressOf ProgChanged
+                    If System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
+                        ' The partial image is removed so the console does not find an incomplete
+                        ' update file.
+                        My.Computer.FileSystem.DeleteFile(selectedDriveLetter & "sega_update.img")
+                    End If
+                    pbStatus.Value = 0
+                    lblln.Text = "Download stopped"
+                    lblProgPerc.Text = "0%"
+                    btnDwn.Text = "Download"
+                    ComboBox1.Enabled = True
+            End Select
+        Else
+            MessageBox.Show("You have not selected a region from the list!", "No region selected", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+
+    End Sub
+
+    Private Sub ProgChanged(sender As Object, e As Net.DownloadProgressChangedEventArgs)
+        pbStatus.Value = e.ProgressPercentage
+        lblProgPerc.Text = e.ProgressPercentage.ToString & "%"
+        ' CDec keeps fractions, e.g. 5,242,880 bytes / 1024 / 1024 shows as "5.00".
+        lblln.Text = String.Format("{0} MB's / {1} MB's", _
+                                 (CDec(e.BytesReceived) / 1024 / 1024).ToString("0.00"), _
+                                (CDec(e.TotalBytesToReceive) / 1024 / 1024).ToString("0.00"))
+
+        ' Next is enabled only once the percentage text reads exactly "100%".
+        If lblProgPerc.Text = "100%" Then
+            btnNext.Enabled = True
+        End If
+    End Sub
+
+    Private Sub txtUrl_TextChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
+        MessageBox.Show("Update file has been downloaded to your SD card. " + vbNewLine + vbNewLine +
+                        "Next time you put the SD card in the console, you will be asked if you want to update. Select Yes and wait for the process to finsh. " +
+                        "Once this is complete, you can plug the SD card back into the computer and run this app again. The app will prompt you to delete the update if you wish to do so.", "Update info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        frmMain.tsslStatus.Text = "Downloaded update file to " & selectedDriveLetter & "sega_update.img"
+        Me.Dispose()
+    End Sub
+
+    Private Sub lblProgPerc_Click(sender As Object, e As EventArgs) Handles lblProgPerc.Click
+
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        ' "Mega Drive" selects the EU image, and any other item selects the US image.
+        If ComboBox1.SelectedItem = "Mega Drive" Then
+            downloadLink = "https://files.example/sega_update_eu.img"
+            consoleVersion = 1
+        Else
+            downloadLink = "https://files.example/sega_update_us.img"
+            consoleVersion = 2
+        End If
+
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        wc.CancelAsync()
+        RemoveHandler wc.DownloadProgressChanged, AddressOf ProgChanged
+        If System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
+            My.Computer.FileSystem.DeleteFile(selectedDriveLetter & "sega_update.img")
+        End If
+        Me.Dispose()
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        System.Diagnostics.Process.Start("https://forum.example/threads/custom-firmware")
+    End Sub
+
+    Private Sub frmFileDl_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Me.Dispose()
+    End Sub
+End Class
