@@ -9,7 +9,7 @@ Public Class frmDriveSelect
     Sub CreateSDMountIni(sdLocation As String)
         ' The loader file is never offered on the drive that holds the Windows system folder. The
         ' firmware check below still runs there.
-        If Not selectedDriveLetter = IO.Path.GetPathRoot(Environment.GetFolderPath(Environment.SpecialFolder.System)) Then
+        If Not selectedDriveLetter = IO.Path.GetPathRoot(Environment.GetFolderPath(Environment.SpecialFolder.System) & "/") Then
             If Not IO.File.Exists(sdLocation & "mount_sd.ini") Then
                 If MessageBox.Show("The file required for your Flashback HD to load ROMs from the SD card does not exist." & vbNewLine & vbNewLine &
                                    "Would you like this app to create this for you now?", "mount_sd.ini does not exist",

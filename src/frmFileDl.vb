@@ -88,10 +88,10 @@ Public Class frmFileDl
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' "Mega Drive" selects the EU image, and any other item selects the US image.
         If ComboBox1.SelectedItem = "Mega Drive" Then
-            downloadLink = "https://files.example/sega_update_eu.img"
+            downloadLink = My.Settings.FirmwareUrlEU
             consoleVersion = 1
         Else
-            downloadLink = "https://files.example/sega_update_us.img"
+            downloadLink = My.Settings.FirmwareUrlUS
             consoleVersion = 2
         End If
 

@@ -305,7 +305,7 @@ Public Class frmMain
             Dim strNewersVerNum As String = Nothing
 
             'download updated app version info fail
-            Dim webFile = "https://downloads.example/update.dat"
+            Dim webFile = My.Settings.UpdateUrl
             webClient.DownloadFile(webFile, upDatPath)
 
             'Parse ini values in downloaded main app ini
