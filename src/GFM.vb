@@ -43,6 +43,18 @@ Module GFM
     End Function
 
     ''' <summary>
+    ''' Hands a file or web address to the system's program for it, as Process.Start does on
+    ''' Windows. Mono's Process.Start fails to hand them on, so there xdg-open gets them.
+    ''' </summary>
+    Public Sub OpenWithSystem(target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & target & """")
+        Else
+            Process.Start(target)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' True when the all-games.ini at iniPath already has a section named gameName.
     ''' </summary>
     Public Function CheckForDuplicateGameName(iniPath As String, gameName As String) As Boolean

@@ -1,8 +1,10 @@
 Public Class HelpForm
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' Dispose rather than Close, so this instance cannot be shown again; showing help again
+        ' Disposed, not only closed, so this instance cannot be shown again; showing help again
         ' needs a new HelpForm.
+        ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -22,7 +24,7 @@ Public Class HelpForm
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         LinkLabel1.LinkVisited = True
-        Process.Start("https://members.example/alralix/")
+        OpenWithSystem("https://members.example/alralix/")
     End Sub
 
 End Class

@@ -56,6 +56,8 @@ Public Class frmAddGame
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -275,6 +277,8 @@ Public Class frmAddGame
             End If
 
             'Exit
+            ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+            Me.Close()
             Me.Dispose()
 
         Catch ex As Exception

@@ -136,6 +136,8 @@ Public Class frmDriveSelect
             Finally
                 ' The form closes after any load attempt, whether it succeeded or failed. A
                 ' missing all-games.ini leaves it open so another drive can be chosen.
+                ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+                Me.Close()
                 Me.Dispose()
             End Try
         Else
@@ -149,6 +151,8 @@ Public Class frmDriveSelect
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -108,6 +108,8 @@ Public Class frmEditGame
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -250,6 +252,8 @@ Public Class frmEditGame
             iniFile.Save(iniAllGamesFile)
             frmMain.tsslStatus.Text = txtGameName.Text & " updated successfully"
 
+            ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+            Me.Close()
             Me.Dispose()
 
         Catch ex As IO.IOException

@@ -78,6 +78,8 @@ Public Class frmFileDl
                         "Next time you put the SD card in the console, you will be asked if you want to update. Select Yes and wait for the process to finsh. " +
                         "Once this is complete, you can plug the SD card back into the computer and run this app again. The app will prompt you to delete the update if you wish to do so.", "Update info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         frmMain.tsslStatus.Text = "Downloaded update file to " & selectedDriveLetter & "sega_update.img"
+        ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -103,11 +105,13 @@ Public Class frmFileDl
         If System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
             My.Computer.FileSystem.DeleteFile(selectedDriveLetter & "sega_update.img")
         End If
+        ' Closed before it is disposed, so that Mono enables the window below the dialog again.
+        Me.Close()
         Me.Dispose()
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-        System.Diagnostics.Process.Start("https://forum.example/threads/custom-firmware")
+        OpenWithSystem("https://forum.example/threads/custom-firmware")
     End Sub
 
     Private Sub frmFileDl_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

@@ -177,7 +177,7 @@ Public Class frmMain
         ' "Ready" is the label's designer text, meaning no drive has been chosen yet.
         If Not tsslDrive.Text = "Ready" Then
             If File.Exists(iniAllGamesFile) Then
-                Process.Start(iniAllGamesFile)
+                OpenWithSystem(iniAllGamesFile)
             Else
                 MsgBox("Problem opening file. File is either locked or does not exist!", MsgBoxStyle.Critical)
 
@@ -224,7 +224,7 @@ Public Class frmMain
     Private Sub OpeniniInNotepadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpeniniInNotepadToolStripMenuItem.Click
         If Not tsslDrive.Text = "Ready" Then
             If File.Exists(iniAllGamesFile) Then
-                Process.Start(iniAllGamesFile)
+                OpenWithSystem(iniAllGamesFile)
             Else
                 MsgBox("Problem opening file. File is either locked or does not exist!", MsgBoxStyle.Critical)
             End If
@@ -331,7 +331,7 @@ Public Class frmMain
                     ' would also run a local path or program.
                     If Uri.TryCreate(strNewersVerNum.Trim(), UriKind.Absolute, downloadUri) AndAlso
                         (downloadUri.Scheme = Uri.UriSchemeHttp OrElse downloadUri.Scheme = Uri.UriSchemeHttps) Then
-                        Process.Start(downloadUri.AbsoluteUri)
+                        OpenWithSystem(downloadUri.AbsoluteUri)
                     Else
                         MessageBox.Show("The download page address in the update information is not a valid web address.", "Update Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If

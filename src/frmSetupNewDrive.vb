@@ -33,11 +33,14 @@ Public Class frmSetupNewDrive
 
         frmDriveSelect.CreateSDMountIni(selectedDriveLetter)
 
+        Me.Close()
         Me.Dispose()
+        frmDriveSelect.Close()
         frmDriveSelect.Dispose()
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 
