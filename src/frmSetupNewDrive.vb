@@ -36,7 +36,6 @@ Public Class frmSetupNewDrive
         Me.Close()
         Me.Dispose()
         frmDriveSelect.Close()
-        frmDriveSelect.Dispose()
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
