@@ -1,8 +1,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Test helper. Run works a test's steps on an STA thread of their own, the program's UI thread for
-''' that test, with the working directory in a new temp folder that holds a card stand-in "sd/"
+''' Test helper. Run works a test's steps on one STA thread, the program's UI thread for every
+''' test, with the working directory in a new temp folder that holds a card stand-in "sd/"
 ''' (the Select Drive item "sd/ CARD"). The modal dialogs that open there are answered in order
 ''' from a WinForms Timer: a String presses the button with that text, an Action(Of Form) works the
 ''' dialog. Seen keeps each dialog's caption and message; a dialog with no answer left is closed.
@@ -13,6 +13,8 @@ Friend Module Ui
     Private ReadOnly pending As New Queue(Of Object)
     Private ReadOnly answered As New List(Of Form)
     Private failure As Exception
+    Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
+    Private uiThread As Threading.Thread
 
     ''' <summary>
     ''' The program's My.Settings.
@@ -24,7 +26,7 @@ Friend Module Ui
     End Property
 
     ''' <summary>
-    ''' The program's default form instances on the running test's thread.
+    ''' The program's default form instances on the UI thread.
     ''' </summary>
     ReadOnly Property Forms As Object
         Get
@@ -41,25 +43,34 @@ Friend Module Ui
         failure = Nothing
         Dim besideProgram = {"help.txt", "md_art_placeholder.png"}.Select(Function(name) Path.Combine(Application.StartupPath, name)).Where(Function(file) Not IO.File.Exists(file)).ToList()
         besideProgram.ForEach(Sub(file) IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Path.GetFileName(file)), file))
-        Dim thread As New Threading.Thread(
+        If uiThread Is Nothing Then
+            uiThread = New Threading.Thread(
+                Sub()
+                    Dim timer As New Timer With {.Interval = 100}
+                    AddHandler timer.Tick, AddressOf AnswerDialog
+                    timer.Start()
+                    For Each item In work.GetConsumingEnumerable()
+                        item()
+                    Next
+                End Sub) With {.IsBackground = True}
+            uiThread.SetApartmentState(Threading.ApartmentState.STA)
+            uiThread.Start()
+        End If
+        Dim done As New Threading.ManualResetEventSlim()
+        work.Add(
             Sub()
-                Dim timer As New Timer With {.Interval = 100}
-                AddHandler timer.Tick, AddressOf AnswerDialog
-                timer.Start()
                 Try
                     steps()
                 Catch ex As Exception
                     If failure Is Nothing Then failure = ex
                 Finally
-                    timer.Dispose()
-                    For Each open In Application.OpenForms.Cast(Of Form)().ToList()
-                        open.Dispose()
+                    For Each field In Forms.GetType().GetFields()
+                        TryCast(field.GetValue(Forms), Form)?.Dispose()
                     Next
+                    done.Set()
                 End Try
-            End Sub) With {.IsBackground = True}
-        thread.SetApartmentState(Threading.ApartmentState.STA)
-        thread.Start()
-        Dim ended = thread.Join(30000)
+            End Sub)
+        Dim ended = done.Wait(30000)
         besideProgram.ForEach(AddressOf IO.File.Delete)
         Assert.True(ended, "The test's steps did not end: " & String.Join(" | ", Seen))
         If failure IsNot Nothing Then Throw New Exception(failure.ToString() & vbNewLine & "Dialogs: " & String.Join(" | ", Seen), failure)
