@@ -56,8 +56,7 @@ Public Class MainWindowTests
                 main.Show()
                 Answers(New Action(Of frmDriveSelect)(
                     Sub(dialog)
-                        dialog.lstDrives.Items.Add("sd/ CARD")
-                        dialog.lstDrives.SelectedIndex = dialog.lstDrives.Items.Count - 1
+                        PickCard(dialog)
                         Answers("OK")
                         dialog.btnSelect.PerformClick()
                         Assert.True(dialog.Visible)

@@ -2,8 +2,7 @@ Public Class SetUpDriveTests
 
     Shared Function SetUpCard(afterwards As Action(Of frmDriveSelect)) As Action(Of frmDriveSelect)
         Return Sub(dialog)
-                   dialog.lstDrives.Items.Add("sd/ CARD")
-                   dialog.lstDrives.SelectedIndex = dialog.lstDrives.Items.Count - 1
+                   PickCard(dialog)
                    dialog.btnCreate.PerformClick()
                    afterwards?.Invoke(dialog)
                End Sub

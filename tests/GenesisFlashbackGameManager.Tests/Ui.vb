@@ -162,9 +162,16 @@ Friend Module Ui
     End Function
 
     Sub UseCard(dialog As frmDriveSelect)
+        PickCard(dialog)
+        dialog.btnSelect.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Chooses the card stand-in in Select Drive's list.
+    ''' </summary>
+    Sub PickCard(dialog As frmDriveSelect)
         dialog.lstDrives.Items.Add("sd/ CARD")
         dialog.lstDrives.SelectedIndex = dialog.lstDrives.Items.Count - 1
-        dialog.btnSelect.PerformClick()
     End Sub
 
     ''' <summary>
