@@ -53,15 +53,8 @@ Public Class frmGoogleImg
         If TypeOf sender Is PictureBox Then tile_Click(sender, e)
         If selectedTile Is Nothing Then Exit Sub
 
-        Try
-            Using wc As New Net.WebClient()
-                remoteGoogleImage = Image.FromStream(New IO.MemoryStream(wc.DownloadData(selectedTile.Tag.ToString)))
-            End Using
-        Catch ex As Exception
-            MessageBox.Show("The image could not be downloaded: " & ex.Message, "Image search", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End Try
-
+        ' The tile holds the image as it was downloaded for the results.
+        remoteGoogleImage = selectedTile.Image
         Dim ownerArtwork As PictureBox = Owner.Controls.Find("pbArtwork", True)(0)
         ownerArtwork.Image = remoteGoogleImage
         ownerArtwork.SizeMode = PictureBoxSizeMode.StretchImage

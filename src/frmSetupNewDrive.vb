@@ -13,8 +13,8 @@ Public Class frmSetupNewDrive
 
     Private Sub btnSetUp_Click(sender As Object, e As EventArgs) Handles btnSetUp.Click
         Try
-            IO.Directory.CreateDirectory(selectedDriveLetter & "rom/")
             allGamesIniPath = selectedDriveLetter & "rom/"
+            IO.Directory.CreateDirectory(allGamesIniPath)
             iniAllGamesFile = allGamesIniPath & "all-games.ini"
             Dim newIni As New IniFile(New IniOptions())
             newIni.Save(iniAllGamesFile)
