@@ -11,14 +11,10 @@ Public Class frmAddGame
 
     'CONVERT images to PNG format for the box arts
     Public Sub ConvertImage(Filename As String, DesiredFormat As Drawing.Imaging.ImageFormat, NewFilename As String)
-        ' The NewFilename argument is replaced here, so the image is always saved as
-        ' selectedDriveLetter plus the current txtFileName text.
-        NewFilename = txtFileName.Text
-
         Try
-            Dim Img As Image
-            Img = Image.FromFile(Filename)
-            Img.Save(selectedDriveLetter & NewFilename, DesiredFormat)
+            Using Img As Image = Image.FromFile(Filename)
+                Img.Save(selectedDriveLetter & NewFilename, DesiredFormat)
+            End Using
 
         Catch Ex As Exception
             Throw Ex
@@ -29,30 +25,31 @@ Public Class frmAddGame
     Public Sub addGameToSD(ByVal originalLoc As String, ByVal newLoc As String)
 
         'Create an streams
-        Dim original As System.IO.FileStream = New System.IO.FileStream(originalLoc, IO.FileMode.Open)
         ' FileMode.Create truncates an existing file, so the caller checks for a ROM of the same
         ' name before calling this.
-        Dim produced As System.IO.FileStream = New System.IO.FileStream(newLoc, IO.FileMode.Create)
+        Using original As System.IO.FileStream = New System.IO.FileStream(originalLoc, IO.FileMode.Open),
+            produced As System.IO.FileStream = New System.IO.FileStream(newLoc, IO.FileMode.Create)
 
-        ' A zero-length source never enters the loop, so there is no division by length and an
-        ' empty file is created.
-        Dim length As Long = original.Length - 1
-        ' VB array bounds are inclusive, so this holds 1,048,577 bytes; each read asks for at most
-        ' 1,048,576.
-        Dim buffer As Byte() = New Byte(1048576) {}
-        While original.Position < length
-            Dim done As Integer = original.Read(buffer, 0, 1048576)
-            produced.Write(buffer, 0, done)
-            ' Percentage copied, for the bar's 0 to 100 range. For a 2,500,000-byte ROM, after the
-            ' first chunk this is 1,048,576 / 2,499,999 * 100, which rounds to 42.
-            ProgressBar1.Value = CInt(original.Position / length * 100)
-            ' The copy runs on the UI thread; DoEvents repaints the bar and also lets other clicks
-            ' on the form run before the copy ends.
-            Application.DoEvents()
-        End While
-        produced.Flush()
-        produced.Close()
-        original.Close()
+            ' A zero-length source never enters the loop, so there is no division by length and an
+            ' empty file is created.
+            Dim length As Long = original.Length
+            ' VB array bounds are inclusive, so this holds 1,048,577 bytes; each read asks for at most
+            ' 1,048,576.
+            Dim buffer As Byte() = New Byte(1048576) {}
+            While original.Position < length
+                Dim done As Integer = original.Read(buffer, 0, 1048576)
+                produced.Write(buffer, 0, done)
+                ' Percentage copied, for the bar's 0 to 100 range. For a 2,500,000-byte ROM, after the
+                ' first chunk this is 1,048,576 / 2,500,000 * 100, which rounds to 42.
+                ProgressBar1.Value = CInt(original.Position / length * 100)
+                ' The copy runs on the UI thread; DoEvents repaints the bar and also lets other clicks
+                ' on the form run before the copy ends.
+                Application.DoEvents()
+            End While
+            produced.Flush()
+            produced.Close()
+            original.Close()
+        End Using
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
@@ -88,11 +85,11 @@ Public Class frmAddGame
 
     Private Sub pbArtwork_DragEnter(sender As Object, e As DragEventArgs) Handles pbArtwork.DragEnter
         Dim okay As Boolean
-        ' Only the first dropped file is checked, and Select Case compares case-sensitively, so
-        ' ".PNG" shows no drop effect.
+        ' Only the last dropped file, the one that DragDrop loads, is checked, and Select Case
+        ' compares case-sensitively, so ".PNG" shows no drop effect.
         If e.Data.GetDataPresent(DataFormats.FileDrop, False) Then
             Dim strFiles() As String = e.Data.GetData(DataFormats.FileDrop)
-            Dim fi As New IO.FileInfo(strFiles(0))
+            Dim fi As New IO.FileInfo(strFiles(strFiles.Length - 1))
             Select Case fi.Extension
                 Case ".gif", ".bmp", ".jpg", ".jpeg", ".png"
                     okay = True
@@ -146,6 +143,8 @@ Public Class frmAddGame
         'Just warn the user that there is no image but allow to add the game anyway
         If ofdBrowseArtwork.FileName.Length < 3 Then
             MessageBox.Show("There is no box art image available or there is a problem with your image. Please select an image and try again.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            ' With no file to read, the game is added with the art the form shows.
+            If remoteGoogleImage Is Nothing Then remoteGoogleImage = pbArtwork.Image
         End If
 
         'Declare variables for columns lists
@@ -191,21 +190,22 @@ Public Class frmAddGame
                 resizedImg.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".s.png", System.Drawing.Imaging.ImageFormat.Png)
             Else
                 'Instantiate file stream to read image for both small and large artwork
-                Dim fs As FileStream = New FileStream(ofdBrowseArtwork.FileName.ToString, FileMode.Open, FileAccess.Read)
-                ' An Image from FromStream needs its stream open while in use, so both resized
-                ' copies are made and saved before fs is closed.
-                Dim boxArtImg As Image = Image.FromStream(fs)
+                Using fs As FileStream = New FileStream(ofdBrowseArtwork.FileName.ToString, FileMode.Open, FileAccess.Read)
+                    ' An Image from FromStream needs its stream open while in use, so both resized
+                    ' copies are made and saved before fs is closed.
+                    Dim boxArtImg As Image = Image.FromStream(fs)
 
-                img = ResizeImage(boxArtImg, New Size(183, 255), False)
-                Dim resizedImg As Image = ResizeImage(boxArtImg, New Size(122, 170), False)
+                    img = ResizeImage(boxArtImg, New Size(183, 255), False)
+                    Dim resizedImg As Image = ResizeImage(boxArtImg, New Size(122, 170), False)
 
-                'SAVE MEDIUM ARTWORK (used for in-app)
-                img.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".png", System.Drawing.Imaging.ImageFormat.Png)
+                    'SAVE MEDIUM ARTWORK (used for in-app)
+                    img.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".png", System.Drawing.Imaging.ImageFormat.Png)
 
-                'SAVE SMALL ARTWORK (used for when list sizes smaller)
-                resizedImg.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".s.png", System.Drawing.Imaging.ImageFormat.Png)
+                    'SAVE SMALL ARTWORK (used for when list sizes smaller)
+                    resizedImg.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".s.png", System.Drawing.Imaging.ImageFormat.Png)
 
-                fs.Close()
+                    fs.Close()
+                End Using
             End If
 
 
@@ -271,8 +271,8 @@ Public Class frmAddGame
             ' Save the loction of the last folder accessed
             My.Settings.frmAddGame_LastRomPath = Path.GetDirectoryName(ofdBrowseGame.FileName) & "\"
 
-            'Save the loction of the last folder accessed if it isn't the placeholder 
-            If Path.GetFileNameWithoutExtension(ofdBrowseArtwork.FileName) <> "md_art_placeholder" Then
+            'Save the loction of the last folder accessed if a file was chosen and it isn't the placeholder 
+            If ofdBrowseArtwork.FileName <> "" AndAlso Path.GetFileNameWithoutExtension(ofdBrowseArtwork.FileName) <> "md_art_placeholder" Then
                 My.Settings.frmAddGame_LastBoxArtPath = Path.GetDirectoryName(ofdBrowseArtwork.FileName) & "\"
             End If
 
@@ -368,12 +368,16 @@ Public Class frmAddGame
     Sub browseArtwork(ByVal artworkFileName As String)
 
         'Instantiate file stream to read the image
-        Dim fs As FileStream = New FileStream(artworkFileName, FileMode.Open, FileAccess.Read)
-        pbArtwork.Image = Image.FromStream(fs)
+        Using fs As FileStream = New FileStream(artworkFileName, FileMode.Open, FileAccess.Read)
+            ' A copy, as an image from a stream needs the stream open while it is shown.
+            pbArtwork.Image = New Bitmap(Image.FromStream(fs))
 
-        pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
+            pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
 
-        fs.Close()
+            fs.Close()
+        End Using
+        ' The chosen file replaces an image from an earlier image search.
+        remoteGoogleImage = Nothing
 
     End Sub
 
@@ -424,7 +428,7 @@ Public Class frmAddGame
         Dim okay As Boolean
         If e.Data.GetDataPresent(DataFormats.FileDrop, False) Then
             Dim strFiles() As String = e.Data.GetData(DataFormats.FileDrop)
-            Dim fi As New IO.FileInfo(strFiles(0))
+            Dim fi As New IO.FileInfo(strFiles(strFiles.Length - 1))
             Select Case fi.Extension
                 ' Same extensions as the browse filter; the comparison is case-sensitive.
                 Case ".bin", ".md", ".sms", ".gg", ".32x", ".chd", ".zip"
@@ -441,7 +445,7 @@ Public Class frmAddGame
         Dim okay As Boolean
         If e.Data.GetDataPresent(DataFormats.FileDrop, False) Then
             Dim strFiles() As String = e.Data.GetData(DataFormats.FileDrop)
-            Dim fi As New IO.FileInfo(strFiles(0))
+            Dim fi As New IO.FileInfo(strFiles(strFiles.Length - 1))
             Select Case fi.Extension
                 Case ".bin", ".md", ".sms", ".gg", ".32x", ".chd", ".zip"
                     okay = True

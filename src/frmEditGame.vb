@@ -28,9 +28,13 @@ Public Class frmEditGame
 
         artPath = artworkFileName
         FileStream = New FileStream(artPath, FileMode.Open, FileAccess.Read)
-        pbArtwork.Image = Image.FromStream(FileStream)
-        pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
-        FileStream.Close()
+        Try
+            ' A copy, as an image from a stream needs the stream open while it is shown.
+            pbArtwork.Image = New Bitmap(Image.FromStream(FileStream))
+            pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
+        Finally
+            FileStream.Close()
+        End Try
 
     End Sub
 
@@ -42,6 +46,8 @@ Public Class frmEditGame
                 pbArtwork.Image = GFM.SafeImageFromFile(ofdBrowseBoxArt.FileName)
                 pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
                 boxArtHasChanged = True
+                ' The chosen file replaces an image from an earlier image search.
+                remoteGoogleImage = Nothing
             End If
         Catch ex As Exception
             MessageBox.Show("The following error occurred: " & ex.ToString)
@@ -74,8 +80,8 @@ Public Class frmEditGame
             'this loop gets each value from the INI file into the iniKeyNames Hashtable where the dictionary variable
             'is the key name and dictionary value is the value
             For Each var In selectedGameSection.Keys
-                ' Hashtable.Add throws on a key name that appears twice in the section. The empty
-                ' Catch then skips every field after it.
+                ' Hashtable.Add throws on a key name that appears twice in the section; the Catch
+                ' then closes the form.
                 iniKeyNames.Add(var.Name, var.Value)
             Next
 
@@ -95,14 +101,21 @@ Public Class frmEditGame
             txtY.Text = iniKeyNames.Item("Y")
             txtZ.Text = iniKeyNames.Item("Z")
             txtDescription.Text = iniKeyNames.Item("Description")
-            ' If the art file is missing, browseArtwork throws here and the title and
-            ' gameNameBeforeChange are left unset.
-            browseArtwork(selectedDriveLetter & iniKeyNames.Item("File") & ".png")
+            ' A game without art shows the no-art cover, as in the main window's list.
+            If File.Exists(selectedDriveLetter & iniKeyNames.Item("File") & ".png") Then
+                browseArtwork(selectedDriveLetter & iniKeyNames.Item("File") & ".png")
+            Else
+                pbArtwork.Image = Base64ToImage(noBoxArtImage)
+            End If
             Me.Text = "Editing game: " & frmMain.ListView1.SelectedItems(0).Text
             ' This is set last, so it is only filled when every step above succeeds.
             gameNameBeforeChange = txtGameName.Text 'store this to compare later when saving changes 
 
         Catch ex As Exception
+            ' A section that cannot be read, such as one with a repeated key, is not edited, so
+            ' that its partly filled fields are never saved over it.
+            MessageBox.Show("The following error occurred: " & ex.ToString)
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         End Try
 
     End Sub
@@ -123,11 +136,10 @@ Public Class frmEditGame
 
             If txtGameName.Text <> gameNameBeforeChange Then
                 ' The rename is done on the raw file text before the INI is loaded below, so that
-                ' Sections(txtGameName.Text) finds the section under its new name. Every
-                ' occurrence of the bracketed old name in the file is replaced, not only the
-                ' section header.
+                ' Sections(txtGameName.Text) finds the section under its new name. Only a line
+                ' that starts with the bracketed old name, the section header, is renamed.
                 My.Computer.FileSystem.WriteAllText(iniAllGamesFile,
-                                                    My.Computer.FileSystem.ReadAllText(iniAllGamesFile).Replace("[" & selectedGameSection.Name & "]", "[" & txtGameName.Text & "]"),
+                                                    System.Text.RegularExpressions.Regex.Replace(My.Computer.FileSystem.ReadAllText(iniAllGamesFile), "^\[" & System.Text.RegularExpressions.Regex.Escape(selectedGameSection.Name) & "\]", Function(header) "[" & txtGameName.Text & "]", System.Text.RegularExpressions.RegexOptions.Multiline),
                                                     False)
                 frmMain.ListView1.SelectedItems(0).Text = txtGameName.Text
             End If
@@ -281,8 +293,8 @@ Public Class frmEditGame
             Dim fi As FileInfo
             Dim paths() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
 
-            ' Assume that you have one file in the path variable now.
-            fi = New FileInfo(paths(0))
+            ' The last path is checked, as it is the one that DragDrop loads.
+            fi = New FileInfo(paths(paths.Length - 1))
             Dim ext As String = fi.Extension.ToLowerInvariant()
             ' The extension is lower-cased first, so ".PNG" is accepted too.
             If ext = ".gif" Or ext = ".bmp" Or ext = ".jpg" Or ext = ".jpeg" Or
@@ -305,6 +317,8 @@ Public Class frmEditGame
         browseArtwork(filePath)
         ofdBrowseBoxArt.FileName = filePath
         boxArtHasChanged = True
+        ' The dropped file replaces an image from an earlier image search.
+        remoteGoogleImage = Nothing
     End Sub
 
     Private Sub frmEditGame_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

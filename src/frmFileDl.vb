@@ -6,6 +6,7 @@ Public Class frmFileDl
 
     Private Sub frmFileDl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         wc = New Net.WebClient()
+        AddHandler wc.DownloadFileCompleted, AddressOf DownloadCompleted
     End Sub
 
     Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
@@ -38,7 +39,9 @@ Public Class frmFileDl
                 Case Else
                     wc.CancelAsync()
                     RemoveHandler wc.DownloadProgressChanged, AddressOf ProgChanged
-                    If System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
+                    ' A running download keeps the image open until it stops, so then
+                    ' DownloadCompleted removes it.
+                    If Not wc.IsBusy AndAlso System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
                         ' The partial image is removed so the console does not find an incomplete
                         ' update file.
                         My.Computer.FileSystem.DeleteFile(selectedDriveLetter & "sega_update.img")
@@ -66,6 +69,23 @@ Public Class frmFileDl
         ' Next is enabled only once the percentage text reads exactly "100%".
         If lblProgPerc.Text = "100%" Then
             btnNext.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Removes the image of a download that was cancelled or failed, once the web client has closed
+    ''' it, and reports a failure.
+    ''' </summary>
+    Private Sub DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        If (e.Cancelled OrElse e.Error IsNot Nothing) AndAlso System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
+            My.Computer.FileSystem.DeleteFile(selectedDriveLetter & "sega_update.img")
+        End If
+        If e.Error IsNot Nothing AndAlso Not e.Cancelled Then
+            RemoveHandler wc.DownloadProgressChanged, AddressOf ProgChanged
+            lblln.Text = "Download failed"
+            btnDwn.Text = "Download"
+            ComboBox1.Enabled = True
+            MessageBox.Show("The download failed: " & e.Error.Message, "Download failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
 
@@ -102,7 +122,8 @@ Public Class frmFileDl
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         wc.CancelAsync()
         RemoveHandler wc.DownloadProgressChanged, AddressOf ProgChanged
-        If System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
+        ' Only an image downloaded here is removed; DownloadCompleted removes one still downloading.
+        If btnDwn.Text <> "Download" AndAlso Not wc.IsBusy AndAlso System.IO.File.Exists(selectedDriveLetter & "sega_update.img") Then
             My.Computer.FileSystem.DeleteFile(selectedDriveLetter & "sega_update.img")
         End If
         ' Closed before it is disposed, so that Mono enables the window below the dialog again.
@@ -115,6 +136,10 @@ Public Class frmFileDl
     End Sub
 
     Private Sub frmFileDl_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' A download still running is stopped with the window, and DownloadCompleted removes its image.
+        wc.CancelAsync()
+        RemoveHandler wc.DownloadProgressChanged, AddressOf ProgChanged
+        wc.Dispose()
         Me.Dispose()
     End Sub
 End Class

@@ -157,7 +157,8 @@ Public Class frmMain
 
         End If
 
-        My.Settings.frmMain_WindowState = Me.WindowState
+        ' A minimized window is not restored minimized, where it would seem not to open.
+        If Me.WindowState <> FormWindowState.Minimized Then My.Settings.frmMain_WindowState = Me.WindowState
 
         'Save settings
         My.Settings.Save()
@@ -195,7 +196,7 @@ Public Class frmMain
             If sfdExport2017.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
 
-                If System.IO.File.Exists(iniAllGamesFile) Then
+                If System.IO.File.Exists(iniAllGamesFile) AndAlso Path.GetFullPath(sfdExport2017.FileName) <> Path.GetFullPath(iniAllGamesFile) Then
                     ' File.Copy without overwrite throws if the target already exists, and that
                     ' error is shown by the Catch below.
                     System.IO.File.Copy(iniAllGamesFile, sfdExport2017.FileName)
@@ -206,7 +207,7 @@ Public Class frmMain
                     My.Computer.FileSystem.WriteAllText(sfdExport2017.FileName, System.Text.RegularExpressions.Regex.Replace(My.Computer.FileSystem.ReadAllText(sfdExport2017.FileName), "Genre=.*", "Genre=Sega"), False)
 
                 Else
-                    If sfdExport2017.FileName = iniAllGamesFile Then
+                    If Path.GetFullPath(sfdExport2017.FileName) = Path.GetFullPath(iniAllGamesFile) Then
                         MessageBox.Show("You cannot save over your original all-games.ini file. Please choose another name or save in a different location.", "Error saving file", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 End If

@@ -32,7 +32,7 @@ Public Class AddEditGameTests
             Sub()
                 Settings.frmMain_tsmiCleanGameName = True
                 WriteCard()
-                Dim sonic = NewRom("Sonic The Hedgehog (USA) [!].bin", 2500000)
+                Dim sonic = NewRom("Sonic The Hedgehog (USA) [!].bin", 1048577)
                 Dim rage = NewRom("Streets of Rage.md", 1000)
                 SaveImage("cover.png", Color.Red)
                 Dim main = OpenCard()
@@ -56,6 +56,26 @@ Public Class AddEditGameTests
                 Assert.Equal("2 games", main.tsslGameCount.Text)
                 Assert.Equal(Path.GetFullPath("roms") & "\", Settings.frmAddGame_LastRomPath)
                 Assert.Equal(Environment.CurrentDirectory & "\", Settings.frmAddGame_LastBoxArtPath)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub AddGameWithNoArtAndNoPlaceholderWarnsThenAddsItWithTheNoArtCover()
+        Ui.Run(
+            Sub()
+                IO.File.Delete(Path.Combine(Application.StartupPath, "md_art_placeholder.png"))
+                WriteCard()
+                Dim rage = NewRom("Streets of Rage.md", 1000)
+                Dim main = OpenCard()
+                Answers(AddGame(rage, Nothing), "OK")
+                main.btnAddGame.PerformClick()
+
+                Assert.Equal({"Error: There is no box art image available or there is a problem with your image. Please select an image and try again."}, Seen.Skip(2))
+                Assert.Equal({"", "[Streets of Rage]", "File=/rom/StreetsofRage.md"}, IO.File.ReadAllLines("sd/rom/all-games.ini").Take(3))
+                Using art = New Bitmap("sd/rom/StreetsofRage.md.png")
+                    Assert.Equal(New Size(183, 255), art.Size)
+                End Using
+                Assert.Equal({"Streets of Rage"}, Tiles(main))
             End Sub)
     End Sub
 
@@ -172,6 +192,36 @@ Public Class AddEditGameTests
                 Assert.Contains("Platform=Genesis", section)
                 AssertArt("sd/rom/AlphaGame.bin.png", New Size(60, 84), Color.Blue)
                 Assert.Equal({"Alpha Game"}, Tiles(main))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub EditGameOpensAGameWithoutArtButNotASectionItCannotRead()
+        Ui.Run(
+            Sub()
+                WriteCard("Alpha Game", "Beta Game")
+                IO.File.Delete("sd/rom/AlphaGame.bin.png")
+                IO.File.AppendAllText("sd/rom/all-games.ini", "Sort=Beta" & vbNewLine & "Year=1992" & vbNewLine)
+                Dim before = IO.File.ReadAllText("sd/rom/all-games.ini")
+                Dim main = OpenCard()
+                main.ListView1.Items("Beta Game").Selected = True
+                Answers("OK")
+                Handle(main, "ListView1_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+                Assert.Equal(before, IO.File.ReadAllText("sd/rom/all-games.ini"))
+                Assert.StartsWith("The following error occurred: ", Seen(1).Substring(Seen(1).IndexOf(": ") + 2))
+                Assert.Equal(2, Seen.Count)
+
+                main.ListView1.Items("Alpha Game").Selected = True
+                Answers(New Action(Of frmEditGame)(
+                    Sub(dialog)
+                        Assert.Equal("Editing game: Alpha Game", dialog.Text)
+                        Assert.NotNull(dialog.pbArtwork.Image)
+                        dialog.txtGameName.Text = "Alpha Game Deluxe"
+                        dialog.btnUpdate.PerformClick()
+                    End Sub))
+                Handle(main, "ListView1_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+                Assert.Contains("[Alpha Game Deluxe]", IO.File.ReadAllLines("sd/rom/all-games.ini"))
+                Assert.Equal({"Alpha Game Deluxe", "Beta Game"}, Tiles(main))
             End Sub)
     End Sub
 

@@ -72,12 +72,27 @@ Public Class WebJobsTests
                 Dim firmware(300000) As Byte
                 Call New Random(7).NextBytes(firmware)
                 IO.File.WriteAllBytes(Path.Combine(web.Site, "sega_update_us.img"), firmware)
+                Dim stalling As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                stalling.Start()
+                Settings("FirmwareUrlEU") = "http://127.0.0.1:" & DirectCast(stalling.LocalEndpoint, Net.IPEndPoint).Port & "/sega_update_eu.img"
+                stalling.BeginAcceptTcpClient(
+                    Sub(accepted)
+                        Dim reply = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: 1000000" & vbCrLf & vbCrLf & New String("x"c, 1000))
+                        stalling.EndAcceptTcpClient(accepted).GetStream().Write(reply, 0, reply.Length)
+                    End Sub, Nothing)
                 WriteCard("Alpha Game")
                 Dim main = OpenCard()
                 Answers(New Action(Of frmFileDl)(
                     Sub(dialog)
                         Answers("OK")
                         dialog.btnDwn.PerformClick()
+                        dialog.ComboBox1.SelectedItem = "Mega Drive"
+                        dialog.btnDwn.PerformClick()
+                        Assert.True(WaitFor(Function() dialog.lblln.Text.EndsWith(" MB's")), dialog.lblln.Text)
+                        dialog.btnDwn.PerformClick()
+                        Assert.True(WaitFor(Function() Not IO.File.Exists("sd/sega_update.img")))
+                        Assert.Equal("Download", dialog.btnDwn.Text)
+                        stalling.Stop()
                         dialog.ComboBox1.SelectedItem = "Genesis"
                         dialog.btnDwn.PerformClick()
                         Assert.True(WaitFor(Function() dialog.btnNext.Enabled AndAlso New FileInfo("sd/sega_update.img").Length = firmware.Length), dialog.lblln.Text & dialog.lblProgPerc.Text & IO.File.Exists("sd/sega_update.img"))
@@ -114,6 +129,18 @@ Public Class WebJobsTests
 
                 AddEditGameTests.AssertArt("sd/rom/AlphaGame.bin.png", New Size(183, 255), Color.Green)
                 AddEditGameTests.AssertArt("sd/rom/AlphaGame.bin.s.png", New Size(122, 170), Color.Green)
+
+                SaveImage("cover.png", Color.Red)
+                main.ListView1.Items(0).Selected = True
+                Answers(New Action(Of frmEditGame)(
+                    Sub(dialog)
+                        dialog.btnGoogleImg.PerformClick()
+                        DirectCast(Forms.frmGoogleImg, frmGoogleImg).btnUseImage.PerformClick()
+                        Drop(dialog, "pbArtwork_DragDrop", Path.GetFullPath("cover.png"))
+                        dialog.btnUpdate.PerformClick()
+                    End Sub))
+                Handle(main, "ListView1_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+                AddEditGameTests.AssertArt("sd/rom/AlphaGame.bin.png", New Size(183, 255), Color.Red)
             End Sub)
     End Sub
 
