@@ -367,15 +367,10 @@ Public Class frmAddGame
 
     Sub browseArtwork(ByVal artworkFileName As String)
 
-        'Instantiate file stream to read the image
-        Using fs As FileStream = New FileStream(artworkFileName, FileMode.Open, FileAccess.Read)
-            ' A copy, as an image from a stream needs the stream open while it is shown.
-            pbArtwork.Image = New Bitmap(Image.FromStream(fs))
+        pbArtwork.Image = SafeImageFromFile(artworkFileName)
 
-            pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
+        pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
 
-            fs.Close()
-        End Using
         ' The chosen file replaces an image from an earlier image search.
         remoteGoogleImage = Nothing
 

@@ -23,18 +23,11 @@ Public Class frmEditGame
     Sub browseArtwork(ByVal artworkFileName As String)
         'This function displays the selected picture image in a filestream picturebox called pbArtwork
 
-        Dim FileStream As FileStream
         Dim artPath As String
 
         artPath = artworkFileName
-        FileStream = New FileStream(artPath, FileMode.Open, FileAccess.Read)
-        Try
-            ' A copy, as an image from a stream needs the stream open while it is shown.
-            pbArtwork.Image = New Bitmap(Image.FromStream(FileStream))
-            pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
-        Finally
-            FileStream.Close()
-        End Try
+        pbArtwork.Image = GFM.SafeImageFromFile(artPath)
+        pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
 
     End Sub
 
