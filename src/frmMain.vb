@@ -10,12 +10,12 @@ Imports System.Net
 ''' designer, and the export button starts hidden.
 ''' </summary>
 Public Class frmMain
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnOpenIni.Click
+    Private Sub btnOpenIni_Click(sender As Object, e As EventArgs) Handles btnOpenIni.Click
         frmDriveSelect.ShowDialog()
 
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Overrides the Tile view set in the designer.
         Me.ListView1.View = View.LargeIcon
@@ -35,7 +35,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripStatusLabel1_Click(sender As Object, e As EventArgs) Handles tsslDrive.Click
+    Private Sub tsslDrive_Click(sender As Object, e As EventArgs) Handles tsslDrive.Click
 
     End Sub
 
@@ -187,7 +187,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles btnExport2017.Click
+    Private Sub btnExport2017_Click(sender As Object, e As EventArgs) Handles btnExport2017.Click
 
         Try
 
