@@ -1,6 +1,6 @@
 Public Class HelpForm
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Disposed, not only closed, so this instance cannot be shown again; showing help again
         ' needs a new HelpForm.
         ' Closed before it is disposed, so that Mono enables the window below the dialog again.

@@ -62,14 +62,14 @@ Partial Class frmAddGame
         Me.btnAddGame = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
-        Me.Label16 = New System.Windows.Forms.Label()
+        Me.lblStatus = New System.Windows.Forms.Label()
         Me.Label17 = New System.Windows.Forms.Label()
         Me.ofdBrowseGame = New System.Windows.Forms.OpenFileDialog()
         Me.ofdBrowseArtwork = New System.Windows.Forms.OpenFileDialog()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.ToolTip2 = New System.Windows.Forms.ToolTip(Me.components)
         Me.cbPlatform = New System.Windows.Forms.ComboBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnGoogleImg = New System.Windows.Forms.Button()
         Me.pbArtwork = New System.Windows.Forms.PictureBox()
         Me.GroupBox1.SuspendLayout()
         CType(Me.pbArtwork, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -189,7 +189,7 @@ Partial Class frmAddGame
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.btnGoogleImg)
         Me.GroupBox1.Controls.Add(Me.btnBrowseArtwork)
         Me.GroupBox1.Controls.Add(Me.pbArtwork)
         Me.GroupBox1.Location = New System.Drawing.Point(694, 243)
@@ -395,14 +395,14 @@ Partial Class frmAddGame
         Me.ProgressBar1.Size = New System.Drawing.Size(510, 31)
         Me.ProgressBar1.TabIndex = 35
         '
-        'Label16
+        'lblStatus
         '
-        Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(14, 578)
-        Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(55, 20)
-        Me.Label16.TabIndex = 36
-        Me.Label16.Text = "Ready"
+        Me.lblStatus.AutoSize = True
+        Me.lblStatus.Location = New System.Drawing.Point(14, 578)
+        Me.lblStatus.Name = "lblStatus"
+        Me.lblStatus.Size = New System.Drawing.Size(55, 20)
+        Me.lblStatus.TabIndex = 36
+        Me.lblStatus.Text = "Ready"
         '
         'Label17
         '
@@ -423,15 +423,15 @@ Partial Class frmAddGame
         Me.cbPlatform.TabIndex = 38
         Me.cbPlatform.Text = "Genesis"
         '
-        'Button1
+        'btnGoogleImg
         '
-        Me.Button1.BackgroundImage = CType(resources.GetObject("Button1.BackgroundImage"), System.Drawing.Image)
-        Me.Button1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Button1.Location = New System.Drawing.Point(153, 255)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(42, 33)
-        Me.Button1.TabIndex = 15
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnGoogleImg.BackgroundImage = CType(resources.GetObject("btnGoogleImg.BackgroundImage"), System.Drawing.Image)
+        Me.btnGoogleImg.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnGoogleImg.Location = New System.Drawing.Point(153, 255)
+        Me.btnGoogleImg.Name = "btnGoogleImg"
+        Me.btnGoogleImg.Size = New System.Drawing.Size(42, 33)
+        Me.btnGoogleImg.TabIndex = 15
+        Me.btnGoogleImg.UseVisualStyleBackColor = True
         '
         'pbArtwork
         '
@@ -448,7 +448,7 @@ Partial Class frmAddGame
         Me.ClientSize = New System.Drawing.Size(932, 644)
         Me.Controls.Add(Me.cbPlatform)
         Me.Controls.Add(Me.Label17)
-        Me.Controls.Add(Me.Label16)
+        Me.Controls.Add(Me.lblStatus)
         Me.Controls.Add(Me.ProgressBar1)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnAddGame)
@@ -537,12 +537,12 @@ Partial Class frmAddGame
     Friend WithEvents btnAddGame As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
-    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents ofdBrowseGame As System.Windows.Forms.OpenFileDialog
     Friend WithEvents ofdBrowseArtwork As System.Windows.Forms.OpenFileDialog
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
     Friend WithEvents cbPlatform As System.Windows.Forms.ComboBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnGoogleImg As System.Windows.Forms.Button
 End Class

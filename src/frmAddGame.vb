@@ -153,7 +153,7 @@ Public Class frmAddGame
         Try
 
             'Status 
-            Label16.Text = "Copying..."
+            lblStatus.Text = "Copying..."
 
             'Check duplicate game name before proceeding
             If CheckForDuplicateGameName(iniAllGamesFile, txtGameName.Text.ToString) Then
@@ -282,7 +282,7 @@ Public Class frmAddGame
             Me.Dispose()
 
         Catch ex As Exception
-            Label16.Text = "Error!"
+            lblStatus.Text = "Error!"
             MessageBox.Show("The following error occurred: " & ex.ToString)
 
         Finally
@@ -514,7 +514,7 @@ Public Class frmAddGame
         Me.Dispose()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnGoogleImg_Click(sender As Object, e As EventArgs) Handles btnGoogleImg.Click
 
         'Ensure that game is selected before attempting to conduct a search, otherwise present error message
         If txtGameName.Text = "" Then

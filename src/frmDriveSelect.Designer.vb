@@ -24,7 +24,7 @@ Partial Class frmDriveSelect
     Private Sub InitializeComponent()
         Me.btnSelect = New System.Windows.Forms.Button()
         Me.btnCreate = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnCancel = New System.Windows.Forms.Button()
         Me.lstDrives = New System.Windows.Forms.ListBox()
         Me.SuspendLayout()
         '
@@ -46,14 +46,14 @@ Partial Class frmDriveSelect
         Me.btnCreate.Text = "Set Up This Drive"
         Me.btnCreate.UseVisualStyleBackColor = True
         '
-        'Button1
+        'btnCancel
         '
-        Me.Button1.Location = New System.Drawing.Point(322, 234)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(184, 100)
-        Me.Button1.TabIndex = 3
-        Me.Button1.Text = "Cancel"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnCancel.Location = New System.Drawing.Point(322, 234)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(184, 100)
+        Me.btnCancel.TabIndex = 3
+        Me.btnCancel.Text = "Cancel"
+        Me.btnCancel.UseVisualStyleBackColor = True
         '
         'lstDrives
         '
@@ -71,7 +71,7 @@ Partial Class frmDriveSelect
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(518, 351)
         Me.Controls.Add(Me.lstDrives)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnCreate)
         Me.Controls.Add(Me.btnSelect)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -83,6 +83,6 @@ Partial Class frmDriveSelect
     End Sub
     Friend WithEvents btnSelect As System.Windows.Forms.Button
     Friend WithEvents btnCreate As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents lstDrives As System.Windows.Forms.ListBox
 End Class

@@ -150,7 +150,7 @@ Public Class frmDriveSelect
         btnSelect.PerformClick()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         ' Closed before it is disposed, so that Mono enables the window below the dialog again.
         Me.Close()
         Me.Dispose()

@@ -27,7 +27,7 @@ Partial Class frmFileDl
         Me.btnBrowse = New System.Windows.Forms.Button()
         Me.txtName = New System.Windows.Forms.TextBox()
         Me.btnDwn = New System.Windows.Forms.Button()
-        Me.lblln = New System.Windows.Forms.Label()
+        Me.lblDownloadStatus = New System.Windows.Forms.Label()
         Me.pbStatus = New System.Windows.Forms.ProgressBar()
         Me.lblProgPerc = New System.Windows.Forms.Label()
         Me.fldBrowse = New System.Windows.Forms.FolderBrowserDialog()
@@ -77,15 +77,15 @@ Partial Class frmFileDl
         Me.btnDwn.Text = "Download"
         Me.btnDwn.UseVisualStyleBackColor = True
         '
-        'lblln
+        'lblDownloadStatus
         '
-        Me.lblln.AutoSize = True
-        Me.lblln.Location = New System.Drawing.Point(402, 243)
-        Me.lblln.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.lblln.Name = "lblln"
-        Me.lblln.Size = New System.Drawing.Size(91, 20)
-        Me.lblln.TabIndex = 5
-        Me.lblln.Text = "Not Started"
+        Me.lblDownloadStatus.AutoSize = True
+        Me.lblDownloadStatus.Location = New System.Drawing.Point(402, 243)
+        Me.lblDownloadStatus.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblDownloadStatus.Name = "lblDownloadStatus"
+        Me.lblDownloadStatus.Size = New System.Drawing.Size(91, 20)
+        Me.lblDownloadStatus.TabIndex = 5
+        Me.lblDownloadStatus.Text = "Not Started"
         '
         'pbStatus
         '
@@ -187,7 +187,7 @@ Partial Class frmFileDl
         Me.Controls.Add(Me.btnNext)
         Me.Controls.Add(Me.lblProgPerc)
         Me.Controls.Add(Me.pbStatus)
-        Me.Controls.Add(Me.lblln)
+        Me.Controls.Add(Me.lblDownloadStatus)
         Me.Controls.Add(Me.btnDwn)
         Me.Controls.Add(Me.txtName)
         Me.Controls.Add(Me.btnBrowse)
@@ -208,7 +208,7 @@ Partial Class frmFileDl
     Friend WithEvents btnBrowse As Button
     Friend WithEvents txtName As TextBox
     Friend WithEvents btnDwn As Button
-    Friend WithEvents lblln As Label
+    Friend WithEvents lblDownloadStatus As Label
     Friend WithEvents pbStatus As ProgressBar
     Friend WithEvents lblProgPerc As Label
     Friend WithEvents fldBrowse As FolderBrowserDialog

@@ -47,7 +47,7 @@ Public Class frmFileDl
                         My.Computer.FileSystem.DeleteFile(selectedDriveLetter & "sega_update.img")
                     End If
                     pbStatus.Value = 0
-                    lblln.Text = "Download stopped"
+                    lblDownloadStatus.Text = "Download stopped"
                     lblProgPerc.Text = "0%"
                     btnDwn.Text = "Download"
                     ComboBox1.Enabled = True
@@ -62,7 +62,7 @@ Public Class frmFileDl
         pbStatus.Value = e.ProgressPercentage
         lblProgPerc.Text = e.ProgressPercentage.ToString & "%"
         ' CDec keeps fractions, e.g. 5,242,880 bytes / 1024 / 1024 shows as "5.00".
-        lblln.Text = String.Format("{0} MB's / {1} MB's", _
+        lblDownloadStatus.Text = String.Format("{0} MB's / {1} MB's", _
                                  (CDec(e.BytesReceived) / 1024 / 1024).ToString("0.00"), _
                                 (CDec(e.TotalBytesToReceive) / 1024 / 1024).ToString("0.00"))
 
@@ -82,7 +82,7 @@ Public Class frmFileDl
         End If
         If e.Error IsNot Nothing AndAlso Not e.Cancelled Then
             RemoveHandler wc.DownloadProgressChanged, AddressOf ProgChanged
-            lblln.Text = "Download failed"
+            lblDownloadStatus.Text = "Download failed"
             btnDwn.Text = "Download"
             ComboBox1.Enabled = True
             MessageBox.Show("The download failed: " & e.Error.Message, "Download failed", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -60,7 +60,7 @@ Public Class MainWindowTests
                         Answers("OK")
                         dialog.btnSelect.PerformClick()
                         Assert.True(dialog.Visible)
-                        dialog.Button1.PerformClick()
+                        dialog.btnCancel.PerformClick()
                     End Sub))
                 main.btnOpenIni.PerformClick()
 
@@ -179,7 +179,7 @@ Public Class MainWindowTests
                         Assert.Contains("Set Up This Drive", help.TextBox1.Text)
                         Assert.Equal("Genesis Flashback HD 2018 Game Manager 0.3.2", help.Label1.Text)
                         Handle(help, "LinkLabel1_LinkClicked", Nothing, New LinkLabelLinkClickedEventArgs(help.LinkLabel1.Links(0)))
-                        help.Button1.PerformClick()
+                        help.btnClose.PerformClick()
                     End Sub))
                 main.tsmiHelp.PerformClick()
 

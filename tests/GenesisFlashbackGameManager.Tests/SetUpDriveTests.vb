@@ -45,7 +45,7 @@ Public Class SetUpDriveTests
                 Dim before = IO.File.ReadAllText("sd/rom/all-games.ini")
                 Dim main As frmMain = Forms.frmMain
                 main.Show()
-                Answers(SetUpCard(Sub(dialog) dialog.Button1.PerformClick()), "OK")
+                Answers(SetUpCard(Sub(dialog) dialog.btnCancel.PerformClick()), "OK")
                 main.btnOpenIni.PerformClick()
 
                 Assert.Equal("Error: An 'all-games.ini' already exists on the selected disk. Please choose another drive.", Seen(1))

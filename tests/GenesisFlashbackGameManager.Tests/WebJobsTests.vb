@@ -88,14 +88,14 @@ Public Class WebJobsTests
                         dialog.btnDwn.PerformClick()
                         dialog.ComboBox1.SelectedItem = "Mega Drive"
                         dialog.btnDwn.PerformClick()
-                        Assert.True(WaitFor(Function() dialog.lblln.Text.EndsWith(" MB's")), dialog.lblln.Text)
+                        Assert.True(WaitFor(Function() dialog.lblDownloadStatus.Text.EndsWith(" MB's")), dialog.lblDownloadStatus.Text)
                         dialog.btnDwn.PerformClick()
                         Assert.True(WaitFor(Function() Not IO.File.Exists("sd/sega_update.img")))
                         Assert.Equal("Download", dialog.btnDwn.Text)
                         stalling.Stop()
                         dialog.ComboBox1.SelectedItem = "Genesis"
                         dialog.btnDwn.PerformClick()
-                        Assert.True(WaitFor(Function() dialog.btnNext.Enabled AndAlso New FileInfo("sd/sega_update.img").Length = firmware.Length), dialog.lblln.Text & dialog.lblProgPerc.Text & IO.File.Exists("sd/sega_update.img"))
+                        Assert.True(WaitFor(Function() dialog.btnNext.Enabled AndAlso New FileInfo("sd/sega_update.img").Length = firmware.Length), dialog.lblDownloadStatus.Text & dialog.lblProgPerc.Text & IO.File.Exists("sd/sega_update.img"))
                         Assert.Equal(firmware, IO.File.ReadAllBytes("sd/sega_update.img"))
                         Assert.Equal(100, dialog.pbStatus.Value)
                         dialog.btnCancel.PerformClick()
@@ -154,11 +154,11 @@ Public Class WebJobsTests
                     Sub(dialog)
                         dialog.txtGameName.Text = "Nothing Like It"
                         Answers("OK")
-                        dialog.Button1.PerformClick()
+                        dialog.btnGoogleImg.PerformClick()
                         DirectCast(Forms.frmGoogleImg, frmGoogleImg).btnCancel.PerformClick()
                         Settings("ImageSearchUrl") = web.Address & "missing?q="
                         Answers("OK")
-                        dialog.Button1.PerformClick()
+                        dialog.btnGoogleImg.PerformClick()
                         DirectCast(Forms.frmGoogleImg, frmGoogleImg).btnCancel.PerformClick()
                         Settings("ImageSearchUrl") = web.Address & "search?q="
                         dialog.btnCancel.PerformClick()
