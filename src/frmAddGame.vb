@@ -105,16 +105,16 @@ Public Class frmAddGame
     Private Sub pbArtwork_DragDrop(sender As Object, e As DragEventArgs) Handles pbArtwork.DragDrop
         'Obtain files from drop event
         Dim strFiles() As String = e.Data.GetData(DataFormats.FileDrop)
-        Dim selectedFia As String = Nothing
+        Dim selectedFile As String = Nothing
 
         'Loop through strFiles, keeping the last item
-        For Each selectedFia In strFiles
+        For Each selectedFile In strFiles
         Next
 
-        browseArtwork(selectedFia)
+        browseArtwork(selectedFile)
         ' btnAddGame_Click reads the box art from this path, so a drop must set it as the browse
         ' dialog does.
-        ofdBrowseArtwork.FileName = selectedFia
+        ofdBrowseArtwork.FileName = selectedFile
     End Sub
 
     Private Sub btnAddGame_Click(sender As Object, e As EventArgs) Handles btnAddGame.Click
@@ -147,8 +147,8 @@ Public Class frmAddGame
             If remoteGoogleImage Is Nothing Then remoteGoogleImage = pbArtwork.Image
         End If
 
-        'Declare variables for columns lists
-        Dim listColumn As Integer
+        'Declare the index of the new section
+        Dim newSectionIndex As Integer
 
         Try
 
@@ -233,8 +233,8 @@ Public Class frmAddGame
             New IniKey(iniFile, "Z", txtZ.Text)}))
 
             'ADD some formatting, namely an empty line above the newly added Inikey
-            listColumn = frmMain.ListView1.Items.Count
-            iniFile.Sections.Item(listColumn).TrailingComment.EmptyLinesBefore = 1
+            newSectionIndex = frmMain.ListView1.Items.Count
+            iniFile.Sections.Item(newSectionIndex).TrailingComment.EmptyLinesBefore = 1
 
             ' The INI file is saved before the list is updated, so an error below leaves the game
             ' recorded on the card.

@@ -8,7 +8,7 @@ Public Class frmEditGame
     Public boxArtHasChanged As Boolean = False 'keeps track if boxart has changed or not
     Public currentBoxArtLarge As String = Nothing 'variable to store box art large 
     Public currentBoxArtSmall As String = Nothing 'variable for small
-    Public selectedGameName As String = Nothing 'store the name of the game
+    Public selectedGameFile As String = Nothing 'store the path of the game's ROM
     Public selectedGameSection As Ini.IniSection = Nothing 'used to store the current game section in all-games.ini
     Public gameNameBeforeChange As String = Nothing 'used to store original name before edit
     Public iniKeyNames As New Hashtable() 'Hashtable to store all the INI key names and their values
@@ -63,9 +63,9 @@ Public Class frmEditGame
             'retrieve game section from MAIN form for later use when updating
             selectedGameSection = iniFile.Sections(frmMain.ListView1.SelectedItems(0).Text)
 
-            'this stores the game name of the selected item in the main form. We do this so we can later write the results 
-            'back to the all-games.ini file.
-            selectedGameName = selectedDriveLetter & selectedGameSection.Keys("File").Value
+            'this stores the ROM path of the selected game in the main form. We do this so we can later write its box art
+            'back beside it.
+            selectedGameFile = selectedDriveLetter & selectedGameSection.Keys("File").Value
 
             'start adding INI keys to the iniKeyNames Hashtable. Done so it's easier for interating and updating
             txtGameName.Text = frmMain.ListView1.SelectedItems(0).Text
@@ -200,11 +200,11 @@ Public Class frmEditGame
             'replace the ImageCollection object in the main window. This causes the boxart to display to the listview.
 
             If boxArtHasChanged Then
-                ' selectedGameName is the drive letter plus the "File" value. The large art is
+                ' selectedGameFile is the drive letter plus the "File" value. The large art is
                 ' that name plus ".png", the same path the load reads; the small art is that name
                 ' plus ".s.png".
-                currentBoxArtLarge = (selectedGameName & ".png").Replace(vbCr, "")
-                currentBoxArtSmall = (selectedGameName & ".s.png").Replace(vbCr, "")
+                currentBoxArtLarge = (selectedGameFile & ".png").Replace(vbCr, "")
+                currentBoxArtSmall = (selectedGameFile & ".s.png").Replace(vbCr, "")
 
                 Dim newBoxArt As System.Drawing.Image = Nothing
 
@@ -240,7 +240,7 @@ Public Class frmEditGame
                 ' The old image is removed by key, but the new one is added without a key at the
                 ' end of the list. It must be added before the list item so that Count - 1 is its
                 ' index. The item is then removed and re-added, and Sort restores its place.
-                imgs.Images.RemoveByKey(selectedGameName & ".png")
+                imgs.Images.RemoveByKey(selectedGameFile & ".png")
                 frmMain.ListView1.SelectedItems(0).Remove()
                 imgs.Images.Add(newImage)
                 frmMain.ListView1.Items.Add(txtGameName.Text, imgs.Images.Count - 1)

@@ -303,7 +303,7 @@ Public Class frmMain
 
             Dim webClient As New WebClient()
 
-            Dim strNewersVerNum As String = Nothing
+            Dim downloadPage As String = Nothing
 
             'download updated app version info fail
             Dim webFile = My.Settings.UpdateUrl
@@ -323,14 +323,14 @@ Public Class frmMain
             ' third is the download page. Fewer lines or a non-numeric version throws, and the
             ' error is shown by the Catch below.
             Dim newestVerNum As Integer = lines(1)
-            strNewersVerNum = lines(2).ToString
+            downloadPage = lines(2)
 
             If newestVerNum > appVerInt Then
                 If DialogResult.Yes = MessageBox.Show("A newer version has been found. Would you like to visit the download page now?", "Update Found", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                     Dim downloadUri As Uri = Nothing
                     ' Only absolute http or https addresses are opened, because Process.Start
                     ' would also run a local path or program.
-                    If Uri.TryCreate(strNewersVerNum.Trim(), UriKind.Absolute, downloadUri) AndAlso
+                    If Uri.TryCreate(downloadPage.Trim(), UriKind.Absolute, downloadUri) AndAlso
                         (downloadUri.Scheme = Uri.UriSchemeHttp OrElse downloadUri.Scheme = Uri.UriSchemeHttps) Then
                         OpenWithSystem(downloadUri.AbsoluteUri)
                     Else
