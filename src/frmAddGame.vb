@@ -11,14 +11,9 @@ Public Class frmAddGame
 
     'CONVERT images to PNG format for the box arts
     Public Sub ConvertImage(Filename As String, DesiredFormat As Drawing.Imaging.ImageFormat, NewFilename As String)
-        Try
-            Using Img As Image = Image.FromFile(Filename)
-                Img.Save(selectedDriveLetter & NewFilename, DesiredFormat)
-            End Using
-
-        Catch Ex As Exception
-            Throw Ex
-        End Try
+        Using Img As Image = Image.FromFile(Filename)
+            Img.Save(selectedDriveLetter & NewFilename, DesiredFormat)
+        End Using
     End Sub
 
     'ADD GAME to the SD card
@@ -156,7 +151,7 @@ Public Class frmAddGame
             lblStatus.Text = "Copying..."
 
             'Check duplicate game name before proceeding
-            If CheckForDuplicateGameName(iniAllGamesFile, txtGameName.Text.ToString) Then
+            If CheckForDuplicateGameName(iniAllGamesFile, txtGameName.Text) Then
                 MessageBox.Show("This game name already exists in your 'all-games.ini'. Please choose another name.")
                 Exit Sub
             End If
@@ -168,20 +163,18 @@ Public Class frmAddGame
             End If
 
             'Call function for copy the game to the device
-            addGameToSD(ofdBrowseGame.FileName.ToString, selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text)
+            addGameToSD(ofdBrowseGame.FileName, selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text)
 
             'Create image variables
             Dim img As Image
-            Dim img1 As Image
             Dim img2 As Image
 
             'If remoteGoogleImage has an image, use its object instead of File stream otherwise, use File Stream
             If Not remoteGoogleImage Is Nothing Then
-                img1 = remoteGoogleImage
                 ' 183x255 and 122x170 share the same ratio (about 0.718); the small size is two
                 ' thirds of the medium.
-                img2 = ResizeImage(img1, New Size(183, 255), False)
-                Dim resizedImg As Image = ResizeImage(img1, New Size(122, 170), False)
+                img2 = ResizeImage(remoteGoogleImage, New Size(183, 255), False)
+                Dim resizedImg As Image = ResizeImage(remoteGoogleImage, New Size(122, 170), False)
 
                 'SAVE MEDIUM ARTWORK (used for in-app)
                 img2.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".png", System.Drawing.Imaging.ImageFormat.Png)
@@ -190,7 +183,7 @@ Public Class frmAddGame
                 resizedImg.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".s.png", System.Drawing.Imaging.ImageFormat.Png)
             Else
                 'Instantiate file stream to read image for both small and large artwork
-                Using fs As FileStream = New FileStream(ofdBrowseArtwork.FileName.ToString, FileMode.Open, FileAccess.Read)
+                Using fs As FileStream = New FileStream(ofdBrowseArtwork.FileName, FileMode.Open, FileAccess.Read)
                     ' An Image from FromStream needs its stream open while in use, so both resized
                     ' copies are made and saved before fs is closed.
                     Dim boxArtImg As Image = Image.FromStream(fs)
@@ -247,7 +240,7 @@ Public Class frmAddGame
             If Not remoteGoogleImage Is Nothing Then
                 imgs.Images.Add(remoteGoogleImage)
             Else
-                imgs.Images.Add(SafeImageFromFile(ofdBrowseArtwork.FileName.ToString))
+                imgs.Images.Add(SafeImageFromFile(ofdBrowseArtwork.FileName))
             End If
 
             'Add game name to the list view
@@ -258,7 +251,7 @@ Public Class frmAddGame
 
             'Highlight the newly added game to the list view
             For Each item As ListViewItem In frmMain.ListView1.Items
-                If item.Text = txtGameName.Text.ToString Then
+                If item.Text = txtGameName.Text Then
                     'make the newly added item in the listview visible
                     item.EnsureVisible()
                 End If
@@ -266,7 +259,7 @@ Public Class frmAddGame
 
             'UPDATE status bar
             frmMain.tsslStatus.Text = txtGameName.Text & " added to SD card"
-            frmMain.tsslGameCount.Text = CStr(frmMain.ListView1.Items.Count) & " games"
+            frmMain.tsslGameCount.Text = frmMain.ListView1.Items.Count & " games"
 
             ' Save the loction of the last folder accessed
             My.Settings.frmAddGame_LastRomPath = Path.GetDirectoryName(ofdBrowseGame.FileName) & "\"
@@ -318,7 +311,7 @@ Public Class frmAddGame
             'Show the filter dialog
             If ofdBrowseGame.ShowDialog = Windows.Forms.DialogResult.OK Then
                 'Pass file into the browseGame SUB
-                browseGame(ofdBrowseGame.FileName.ToString)
+                browseGame(ofdBrowseGame.FileName)
             End If
 
         Catch ex As Exception
@@ -334,8 +327,6 @@ Public Class frmAddGame
 
     'Browse for the GAME function
     Sub browseGame(ByVal gameFileName As String)
-        Dim cleanGameName As Boolean = True
-
         'Hack to strip bad characters from names
         'Removes all characters other than alphanumeric and "-/."
         'In brackets, the ^ denotes negation and the a-zA-Z0-9-/. part denotes the character classes to avoid replacing 
@@ -348,12 +339,12 @@ Public Class frmAddGame
         txtFileName.Text = fileNameSafe
 
         'Get full path of selected file in browse dialog to display on the tooltip to reference
-        ToolTip2.SetToolTip(txtFileName, "Original ROM location: " & gameFileName.ToString)
+        ToolTip2.SetToolTip(txtFileName, "Original ROM location: " & gameFileName)
 
         'Only update the game name if the user hadn't filled something in manually
         '...and if it's true push the game name into the clean game name - otherwise
         If txtGameName.Text = "" Then
-            If My.Settings.frmMain_tsmiCleanGameName = cleanGameName Then
+            If My.Settings.frmMain_tsmiCleanGameName Then
                 ' Strips bracketed and parenthesized tags with an optional leading space; "Sonic
                 ' The Hedgehog (USA) [!]" becomes "Sonic The Hedgehog".
                 txtGameName.Text = Regex.Replace(Path.GetFileNameWithoutExtension(gameFileName), " ?\(.*?\)| ?\[.*?\]", String.Empty)
@@ -398,7 +389,7 @@ Public Class frmAddGame
             'Show the filter dialog
             If ofdBrowseArtwork.ShowDialog = Windows.Forms.DialogResult.OK Then
                 'Pass file into the browseArtwork SUB
-                browseArtwork(ofdBrowseArtwork.FileName.ToString)
+                browseArtwork(ofdBrowseArtwork.FileName)
             End If
 
         Catch ex As Exception
@@ -524,7 +515,7 @@ Public Class frmAddGame
             frmGoogleImg.gameNameGoog = txtGameName.Text
 
             'Get file extension of selected game file and update platform name string for Google Image search query based on platform 
-            Dim currentSelectedFileExt As String = Path.GetExtension(ofdBrowseGame.FileName.ToString)
+            Dim currentSelectedFileExt As String = Path.GetExtension(ofdBrowseGame.FileName)
 
             'Populate the platform name
             Select Case currentSelectedFileExt

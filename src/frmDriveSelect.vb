@@ -45,8 +45,8 @@ Public Class frmDriveSelect
         For Each d As DriveInfo In DriveInfo.GetDrives
             ' A drive that isn't ready, such as an empty card reader, is still listed but without
             ' a label.
-            If d.IsReady = True Then
-                volName = d.VolumeLabel.ToString()
+            If d.IsReady Then
+                volName = d.VolumeLabel
             Else
                 volName = ""
             End If
@@ -108,14 +108,14 @@ Public Class frmDriveSelect
                         duplicatesFound = True
                         ' Item keys stay the raw section name. Repeated names are shown wrapped in
                         ' "##" so they stand out in the list.
-                        frmMain.ListView1.Items.Add((section.Name), "##" & section.Name & "##", imgIndexSection)
+                        frmMain.ListView1.Items.Add(section.Name, "##" & section.Name & "##", imgIndexSection)
                     Else
-                        frmMain.ListView1.Items.Add((section.Name), section.Name, imgIndexSection)
+                        frmMain.ListView1.Items.Add(section.Name, section.Name, imgIndexSection)
                     End If
                     imgIndexSection += 1
                 Next
                 frmMain.tsslStatus.Text = ""
-                frmMain.tsslDrive.Text = "Using 'all-games.ini' from " & selectedDriveLetter.ToString
+                frmMain.tsslDrive.Text = "Using 'all-games.ini' from " & selectedDriveLetter
                 frmMain.tsslGameCount.Text = frmMain.ListView1.Items.Count & " games"
 
                 frmMain.btnAddGame.Enabled = True

@@ -1,5 +1,4 @@
 Imports MadMilkman
-Imports System
 Imports System.IO
 
 Public Class frmEditGame
@@ -23,10 +22,7 @@ Public Class frmEditGame
     Sub browseArtwork(ByVal artworkFileName As String)
         'This function displays the selected picture image in a filestream picturebox called pbArtwork
 
-        Dim artPath As String
-
-        artPath = artworkFileName
-        pbArtwork.Image = GFM.SafeImageFromFile(artPath)
+        pbArtwork.Image = GFM.SafeImageFromFile(artworkFileName)
         pbArtwork.SizeMode = PictureBoxSizeMode.StretchImage
 
     End Sub
@@ -182,19 +178,19 @@ Public Class frmEditGame
 
             'This section finally writes all the key and value pairs to the all-games.ini file
 
-            iniFile.Sections(txtGameName.Text).Keys("Sort").Value = txtSort.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Year").Value = txtYear.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Genre").Value = cbGenre.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Platform").Value = cbPlatform.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Dpad").Value = txtDpad.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Start").Value = txtStart.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("A").Value = txtA.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("B").Value = txtB.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("C").Value = txtC.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("X").Value = txtX.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Y").Value = txtY.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Z").Value = txtZ.Text.ToString.Replace(vbCr, "")
-            iniFile.Sections(txtGameName.Text).Keys("Description").Value = txtDescription.Text.ToString.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Sort").Value = txtSort.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Year").Value = txtYear.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Genre").Value = cbGenre.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Platform").Value = cbPlatform.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Dpad").Value = txtDpad.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Start").Value = txtStart.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("A").Value = txtA.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("B").Value = txtB.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("C").Value = txtC.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("X").Value = txtX.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Y").Value = txtY.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Z").Value = txtZ.Text.Replace(vbCr, "")
+            iniFile.Sections(txtGameName.Text).Keys("Description").Value = txtDescription.Text.Replace(vbCr, "")
 
             'If boxArtHasChanged variable is true then resize the image, save image to /ramgames/boxart directories and
             'replace the ImageCollection object in the main window. This causes the boxart to display to the listview.
@@ -214,7 +210,7 @@ Public Class frmEditGame
                 Else
                     ' FileName is set by the Browse button and by a drag and drop, so a dropped
                     ' file is saved through here as well.
-                    newBoxArt = GFM.SafeImageFromFile(ofdBrowseBoxArt.FileName.ToString)
+                    newBoxArt = GFM.SafeImageFromFile(ofdBrowseBoxArt.FileName)
                 End If
 
                 ' Both sizes keep the same shape: 183/255 and 122/170 are each about 0.72.
@@ -236,13 +232,12 @@ Public Class frmEditGame
                 End If
 
                 'Replace the ImageCollection object
-                Dim newImage As System.Drawing.Image = imgLarge
                 ' The old image is removed by key, but the new one is added without a key at the
                 ' end of the list. It must be added before the list item so that Count - 1 is its
                 ' index. The item is then removed and re-added, and Sort restores its place.
                 imgs.Images.RemoveByKey(selectedGameFile & ".png")
                 frmMain.ListView1.SelectedItems(0).Remove()
-                imgs.Images.Add(newImage)
+                imgs.Images.Add(imgLarge)
                 frmMain.ListView1.Items.Add(txtGameName.Text, imgs.Images.Count - 1)
                 frmMain.ListView1.Sort()
 
@@ -282,7 +277,7 @@ Public Class frmEditGame
     Private Sub pbArtwork_DragEnter(sender As Object, e As DragEventArgs) Handles pbArtwork.DragEnter
         'Checks to see if the file dragged is an image file
 
-        If e.Data.GetDataPresent(DataFormats.FileDrop, False) = True Then
+        If e.Data.GetDataPresent(DataFormats.FileDrop, False) Then
             Dim fi As FileInfo
             Dim paths() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
 
@@ -305,7 +300,7 @@ Public Class frmEditGame
         ' The loop keeps the last path, so when several files are dropped, the last one is shown
         ' and saved.
         For Each dropPath In paths
-            filePath = dropPath.ToString
+            filePath = dropPath
         Next
         browseArtwork(filePath)
         ofdBrowseBoxArt.FileName = filePath

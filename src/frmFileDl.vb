@@ -61,10 +61,10 @@ Public Class frmFileDl
     Private Sub ProgChanged(sender As Object, e As Net.DownloadProgressChangedEventArgs)
         pbStatus.Value = e.ProgressPercentage
         lblProgPerc.Text = e.ProgressPercentage.ToString & "%"
-        ' CDec keeps fractions, e.g. 5,242,880 bytes / 1024 / 1024 shows as "5.00".
+        ' / keeps fractions, e.g. 5,242,880 bytes / 1024 / 1024 shows as "5.00".
         lblDownloadStatus.Text = String.Format("{0} MB's / {1} MB's", _
-                                 (CDec(e.BytesReceived) / 1024 / 1024).ToString("0.00"), _
-                                (CDec(e.TotalBytesToReceive) / 1024 / 1024).ToString("0.00"))
+                                 (e.BytesReceived / 1024 / 1024).ToString("0.00"), _
+                                (e.TotalBytesToReceive / 1024 / 1024).ToString("0.00"))
 
         ' Next is enabled only once the percentage text reads exactly "100%".
         If lblProgPerc.Text = "100%" Then

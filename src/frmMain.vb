@@ -81,7 +81,7 @@ Public Class frmMain
                         ' value are stripped.
                         Dim Img_L As String = (fileLong & ".png").Replace(vbCr, "")
                         Dim Img_S As String = (fileLong & ".s.png").Replace(vbCr, "")
-                        Dim File As String = (fileLong).Replace(vbCr, "")
+                        Dim File As String = fileLong.Replace(vbCr, "")
 
                         'Delete images
                         Try
@@ -141,7 +141,7 @@ Public Class frmMain
     Private Sub btnAbout_Click(sender As Object, e As EventArgs) Handles btnAbout.Click
 
         ' Opens the menu just under the button's bottom edge.
-        ContextMenuStrip1.Show(btnAbout, New Point(0, btnAbout.Height.ToString))
+        ContextMenuStrip1.Show(btnAbout, New Point(0, btnAbout.Height))
 
     End Sub
 
@@ -269,7 +269,7 @@ Public Class frmMain
                 If (result.EndsWith("]")) Then
                     If list.Contains(result) Then
 
-                        MessageBox.Show("Found possible duplicate game names in your 'all-games.ini' file: " & result.ToString & vbCrLf & vbCrLf & "Please open in a text editor and remove these sections.", "Duplicate games found", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        MessageBox.Show("Found possible duplicate game names in your 'all-games.ini' file: " & result & vbCrLf & vbCrLf & "Please open in a text editor and remove these sections.", "Duplicate games found", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         fs.Close()
                         Exit Sub
                     Else
@@ -305,9 +305,8 @@ Public Class frmMain
 
             Dim downloadPage As String = Nothing
 
-            'download updated app version info fail
-            Dim webFile = My.Settings.UpdateUrl
-            webClient.DownloadFile(webFile, upDatPath)
+            'download updated app version info file
+            webClient.DownloadFile(My.Settings.UpdateUrl, upDatPath)
 
             'Parse ini values in downloaded main app ini
 
