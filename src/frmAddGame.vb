@@ -41,9 +41,6 @@ Public Class frmAddGame
                 ' on the form run before the copy ends.
                 Application.DoEvents()
             End While
-            produced.Flush()
-            produced.Close()
-            original.Close()
         End Using
     End Sub
 
@@ -196,8 +193,6 @@ Public Class frmAddGame
 
                     'SAVE SMALL ARTWORK (used for when list sizes smaller)
                     resizedImg.Save(selectedDriveLetter & txtSaveLoc.Text & txtFileName.Text & ".s.png", System.Drawing.Imaging.ImageFormat.Png)
-
-                    fs.Close()
                 End Using
             End If
 
